@@ -148,6 +148,9 @@ Public Class FileEncryption
                 File.Delete(input)
 
             Catch ex As Exception
+                ' a wrong password fails here: let go of both files, so the input can be used again
+                If Me.inputFile IsNot Nothing Then Me.inputFile.Close()
+                If Me.outputFile IsNot Nothing Then Me.outputFile.Close()
             End Try
         End Sub
 #End Region
