@@ -44,7 +44,7 @@ Public Class frmConvert
     Sub ch_Color(ByVal richtb As System.Windows.Forms.RichTextBox)
         Dim ii = 1
         For Me.i = 1 To UBound(arrKey)
-            ii = InStr(i, richtb.Text, arrKey(i))
+            ii = InStr(richtb.Text, arrKey(i))
             If ii Then
                 richtb.SelectionStart = ii - 1
                 richtb.SelectionLength = arrKey(i).Length
