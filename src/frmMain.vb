@@ -1,6 +1,10 @@
 Public Class frmMain
 
     Friend objConfig As clsConfig
+    Friend objLib As clsVBLib
+    ' The function shown in the fields, and its example.
+    Dim sTenHam As String = ""
+    Dim sMaViDu As String = ""
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The window opens where it was left; config.xml is written with defaults on the first run.
@@ -12,6 +16,13 @@ Public Class frmMain
         Me.Height = objConfig.App_Height
         If objConfig.App_Maximize Then Me.WindowState = FormWindowState.Maximized
         SplitContainer1.SplitterDistance = objConfig.App_Splitter
+
+        objLib = New clsVBLib
+        objLib.Ten_File_Ham = objLib.Path & "ham.xml"
+        objLib.Ten_File_Nhom = objLib.Path & "nhom.xml"
+        objLib.Ten_File_Vidu = objLib.Path & "vidu.xml"
+        objLib.OpenDB()
+        LoadTree()
     End Sub
 
     Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -31,5 +42,113 @@ Public Class frmMain
         ' frmConvert shows this window again when it closes.
         Me.Hide()
         frmConvert.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Fills the tree with the groups and their functions, and the group list with the groups.
+    ''' </summary>
+    Sub LoadTree()
+        Dim nodeNhom As TreeNode = Nothing
+        tvHam.Nodes.Clear()
+        For Each r As DataRow In objLib.GetFuncNhom("", "TenNhom, TenHam").Rows
+            If nodeNhom Is Nothing OrElse nodeNhom.Text <> r("TenNhom").ToString Then
+                nodeNhom = tvHam.Nodes.Add(r("TenNhom").ToString)
+            End If
+            nodeNhom.Nodes.Add(r("TenHam").ToString, r("TenHam").ToString)
+        Next
+        tvHam.ExpandAll()
+        cboNhom.DisplayMember = "TenNhom"
+        cboNhom.ValueMember = "MaNhom"
+        cboNhom.DataSource = objLib.Table_Nhom
+    End Sub
+
+    ''' <summary>
+    ''' Builds the page of a function, gives it to the WebBrowser and fills the fields; returns the
+    ''' page, or "" when the library has no such function.
+    ''' </summary>
+    Function ShowHam(ByVal TenHam As String) As String
+        Dim objIDE As New clsIDEFormat
+        Dim dt As DataTable = objLib.GetFuncVD("TenHam='" & Replace(TenHam, "'", "''") & "'", "")
+        Dim s As String
+        If dt.Rows.Count = 0 Then Return ""
+        Dim r As DataRow = dt.Rows(0)
+        sTenHam = TenHam
+        sMaViDu = r("MaViDu").ToString
+        txtTenHam.Text = TenHam
+        cboNhom.SelectedValue = r("MaNhom").ToString
+        txtMoTa.Text = CrLf(r("MoTa"))
+        txtThamSo.Text = CrLf(r("ThamSo"))
+        txtGhiChu.Text = CrLf(r("GhiChu"))
+        txtHamLienQuan.Text = CrLf(r("HamLienQuan"))
+        txtViDu.Text = CrLf(r("NoiDung"))
+
+        s = "<b>" & System.Net.WebUtility.HtmlEncode(TenHam) & "</b><br><br>"
+        s = s & "<b>Mô tả</b><br>" & objIDE.HtmlFormat(CrLf(r("MoTa")), False)
+        s = s & "<b>Tham số</b><br>" & objIDE.HtmlFormat(CrLf(r("ThamSo")), False)
+        s = s & "<b>Ví dụ</b><br>" & objIDE.HtmlCode(CrLf(r("NoiDung")))
+        s = s & "<b>Ghi chú</b><br>" & objIDE.HtmlFormat(CrLf(r("GhiChu")), False)
+        s = s & "<b>Hàm liên quan</b><br>" & objIDE.HtmlFormat(CrLf(r("HamLienQuan")), True)
+        s = objIDE.HtmlHeader(s)
+        WebBrowser1.DocumentText = s
+        Return s
+    End Function
+
+    ''' <summary>
+    ''' Line breaks may come back as a bare LF, from XML or a text box, but clsIDEFormat splits
+    ''' lines on CRLF.
+    ''' </summary>
+    Private Function CrLf(ByVal value As Object) As String
+        Return Replace(Replace(value.ToString, vbCrLf, vbLf), vbLf, vbCrLf)
+    End Function
+
+    ''' <summary>
+    ''' Chooses a function in the tree, which shows it.
+    ''' </summary>
+    Sub SelectHam(ByVal TenHam As String)
+        Dim nodes As TreeNode() = tvHam.Nodes.Find(TenHam, True)
+        If nodes.Length > 0 Then tvHam.SelectedNode = nodes(0)
+    End Sub
+
+    Private Sub tvHam_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles tvHam.AfterSelect
+        ' Only a function's node has a page; a group's node has none.
+        If e.Node.Level = 1 Then ShowHam(e.Node.Text)
+    End Sub
+
+    Private Sub WebBrowser1_Navigating(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs) Handles WebBrowser1.Navigating
+        ' A related function's link, #name, shows that function; other links are followed.
+        If e.Url.Fragment.Length > 1 Then
+            e.Cancel = True
+            SelectHam(Uri.UnescapeDataString(e.Url.Fragment.Substring(1)))
+        End If
+    End Sub
+
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        ' The example is added first for its id; when the name is refused, that last row goes again.
+        Dim ID As String = objLib.AddVD(txtViDu.Text)
+        If objLib.AddHam(txtTenHam.Text, cboNhom.SelectedValue, txtMoTa.Text, txtThamSo.Text, txtGhiChu.Text, txtHamLienQuan.Text, ID) Then
+            LoadTree()
+            SelectHam(txtTenHam.Text)
+        Else
+            objLib.Table_Vidu.Rows(objLib.Table_Vidu.Rows.Count - 1).Delete()
+            MessageBox.Show("Hàm " & txtTenHam.Text & " đã có trong thư viện.", Me.Text)
+        End If
+    End Sub
+
+    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
+        If sTenHam = "" Then Exit Sub
+        objLib.DelHam("TenHam='" & Replace(sTenHam, "'", "''") & "'")
+        sTenHam = ""
+        WebBrowser1.DocumentText = ""
+        LoadTree()
+    End Sub
+
+    Private Sub btnEditVD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEditVD.Click
+        If sTenHam = "" Then Exit Sub
+        objLib.EditVD(sMaViDu, txtViDu.Text)
+        ShowHam(sTenHam)
+    End Sub
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        objLib.SaveDB()
     End Sub
 End Class

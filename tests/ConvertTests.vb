@@ -99,13 +99,7 @@ Public Class ConvertTests
     Public Sub J17_FindSelectsEachQuotedSpanInTurn()
         f.tb1.Text = "(princ ""ab"" ""c"")"
         ' The message box that shows the next start is closed as soon as it opens.
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each frm As Form In Application.OpenForms
-                                   If frm IsNot f AndAlso frm.Modal Then frm.Close() : Exit For
-                               Next
-                           End Sub
-        t.Start()
+        Dim t As Timer = CloseMessageBoxSoon(f)
         f.btnFind.PerformClick()
         Assert.Equal(7, f.tb1.SelectionStart)
         Assert.Equal(3, f.tb1.SelectionLength)
