@@ -9,9 +9,19 @@ Public Class clsUpdateDB
         End If
     End Sub
     Function downloadFile() As Boolean
-
+        ' The library's archive is saved beside the program and unzipped there, over the old files.
+        Dim sZip As String = appPath & "lisplib.zip"
+        Try
+            Dim client As New System.Net.WebClient
+            client.DownloadFile(My.Settings.UpdateURL, sZip)
+        Catch ex As Exception
+            Return False
+        End Try
+        ExtractZipFile(sZip, appPath)
+        Return True
     End Function
     Private Shared Sub ExtractZipFile(ByVal zipFileName As String, ByVal destination As String)
+        UnZipFile(zipFileName, destination)
     End Sub
 
 End Class

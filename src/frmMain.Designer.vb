@@ -25,6 +25,7 @@ Partial Class frmMain
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtUser = New System.Windows.Forms.TextBox
         Me.btnConvert = New System.Windows.Forms.Button
+        Me.btnUpdate = New System.Windows.Forms.Button
         Me.SplitContainer1 = New System.Windows.Forms.SplitContainer
         Me.tvHam = New System.Windows.Forms.TreeView
         Me.WebBrowser1 = New System.Windows.Forms.WebBrowser
@@ -75,6 +76,15 @@ Partial Class frmMain
         Me.btnConvert.TabIndex = 2
         Me.btnConvert.Text = "&Converter"
         Me.btnConvert.UseVisualStyleBackColor = True
+        '
+        'btnUpdate
+        '
+        Me.btnUpdate.Location = New System.Drawing.Point(264, 4)
+        Me.btnUpdate.Name = "btnUpdate"
+        Me.btnUpdate.Size = New System.Drawing.Size(85, 23)
+        Me.btnUpdate.TabIndex = 4
+        Me.btnUpdate.Text = "&Update"
+        Me.btnUpdate.UseVisualStyleBackColor = True
         '
         'SplitContainer1
         '
@@ -318,6 +328,7 @@ Partial Class frmMain
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(684, 562)
         Me.Controls.Add(Me.SplitContainer1)
+        Me.Controls.Add(Me.btnUpdate)
         Me.Controls.Add(Me.btnConvert)
         Me.Controls.Add(Me.txtUser)
         Me.Controls.Add(Me.Label1)
@@ -335,6 +346,7 @@ Partial Class frmMain
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txtUser As System.Windows.Forms.TextBox
     Friend WithEvents btnConvert As System.Windows.Forms.Button
+    Friend WithEvents btnUpdate As System.Windows.Forms.Button
     Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
     Friend WithEvents tvHam As System.Windows.Forms.TreeView
     Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser

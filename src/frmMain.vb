@@ -148,6 +148,18 @@ Public Class frmMain
         ShowHam(sTenHam)
     End Sub
 
+    Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
+        Dim objUpdate As New clsUpdateDB
+        If objUpdate.downloadFile() Then
+            objLib.OpenDB()
+            LoadTree()
+            ' Kept in config.xml when the window closes, in the form clsConfig writes.
+            objConfig.DB_Update = Now.Day & "/" & Now.Month & "/" & Now.Year
+        Else
+            MessageBox.Show("Không tải được thư viện.", Me.Text)
+        End If
+    End Sub
+
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         objLib.SaveDB()
     End Sub

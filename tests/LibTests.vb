@@ -119,6 +119,46 @@ Public Class LibTests
     End Function
 
     <Fact>
+    Public Sub J7_UpdateBringsBackADeletedFunction_AndKeepsTheDay()
+        ' The stand-in serves the library as shipped, from a folder apart from the program's files.
+        Dim sDir As String = Path.Combine(Path.GetTempPath(), "lisplib")
+        Directory.CreateDirectory(sDir)
+        For Each sName As String In New String() {"ham.xml", "nhom.xml", "vidu.xml"}
+            File.Copy(Path.Combine(Application.StartupPath, sName), Path.Combine(sDir, sName), True)
+        Next
+        Dim url As New Uri(Global.LispTool.My.MySettings.Default.UpdateURL)
+        Dim info As New ProcessStartInfo(Path.Combine(Application.StartupPath, "UpdateServer.exe"), url.GetLeftPart(UriPartial.Authority) & "/ " & sDir)
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        Dim server As Process = Process.Start(info)
+        Try
+            server.StandardOutput.ReadLine()
+            Choose("car")
+            f.btnDel.PerformClick()
+            f.btnSave.PerformClick()
+            f.objConfig.DB_Update = "1/1/2000"
+            Dim t As Timer = CloseMessageBoxSoon(f)
+            f.btnUpdate.PerformClick()
+            t.Stop()
+            Assert.NotNull(Node("car"))
+            f.Close()
+            Dim conf As New clsConfig
+            conf.loadConfig()
+            Assert.Equal(Now.Day & "/" & Now.Month & "/" & Now.Year, conf.DB_Update)
+        Finally
+            server.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J7_NoServer_DownloadFails_AndTheLibraryStays()
+        Dim sFile As String = Path.Combine(Application.StartupPath, "ham.xml")
+        Dim before As Byte() = File.ReadAllBytes(sFile)
+        Assert.False(New clsUpdateDB().downloadFile())
+        Assert.Equal(before, File.ReadAllBytes(sFile))
+    End Sub
+
+    <Fact>
     Public Sub IDEFormat_CommentsStringsAndLinks()
         Dim objIDE As New clsIDEFormat
         Assert.DoesNotContain("class=c", objIDE.HtmlCode("(princ "";"")"))
