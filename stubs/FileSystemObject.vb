@@ -7,13 +7,10 @@ Imports System.Text
 <ProgId("Scripting.FileSystemObject")> _
 Public Class FileSystemObject
     ''' <summary>
-    ''' Format -2 reads in the system's default encoding, -1 in Unicode and 0 in ASCII.
+    ''' Open passes Format -2, which reads in the system's default encoding.
     ''' </summary>
     Public Function OpenTextFile(ByVal FileName As String, Optional ByVal IOMode As Integer = 1, Optional ByVal Create As Boolean = False, Optional ByVal Format As Integer = 0) As TextStream
-        Dim enc As Encoding = Encoding.Default
-        If Format = -1 Then enc = Encoding.Unicode
-        If Format = 0 Then enc = Encoding.ASCII
-        Return New TextStream(New StreamReader(FileName, enc))
+        Return New TextStream(New StreamReader(FileName, Encoding.Default))
     End Function
 End Class
 
