@@ -76,18 +76,23 @@ Public Class frmMain
         sMaViDu = r("MaViDu").ToString
         txtTenHam.Text = TenHam
         cboNhom.SelectedValue = r("MaNhom").ToString
-        txtMoTa.Text = CrLf(r("MoTa"))
-        txtThamSo.Text = CrLf(r("ThamSo"))
-        txtGhiChu.Text = CrLf(r("GhiChu"))
-        txtHamLienQuan.Text = CrLf(r("HamLienQuan"))
-        txtViDu.Text = CrLf(r("NoiDung"))
+        Dim sMoTa As String = CrLf(r("MoTa"))
+        txtMoTa.Text = sMoTa
+        Dim sThamSo As String = CrLf(r("ThamSo"))
+        txtThamSo.Text = sThamSo
+        Dim sGhiChu As String = CrLf(r("GhiChu"))
+        txtGhiChu.Text = sGhiChu
+        Dim sHamLienQuan As String = CrLf(r("HamLienQuan"))
+        txtHamLienQuan.Text = sHamLienQuan
+        Dim sNoiDung As String = CrLf(r("NoiDung"))
+        txtViDu.Text = sNoiDung
 
         s = "<b>" & System.Net.WebUtility.HtmlEncode(TenHam) & "</b><br><br>"
-        s = s & "<b>Mô tả</b><br>" & objIDE.HtmlFormat(CrLf(r("MoTa")), False)
-        s = s & "<b>Tham số</b><br>" & objIDE.HtmlFormat(CrLf(r("ThamSo")), False)
-        s = s & "<b>Ví dụ</b><br>" & objIDE.HtmlCode(CrLf(r("NoiDung")))
-        s = s & "<b>Ghi chú</b><br>" & objIDE.HtmlFormat(CrLf(r("GhiChu")), False)
-        s = s & "<b>Hàm liên quan</b><br>" & objIDE.HtmlFormat(CrLf(r("HamLienQuan")), True)
+        s = s & "<b>Mô tả</b><br>" & objIDE.HtmlFormat(sMoTa, False)
+        s = s & "<b>Tham số</b><br>" & objIDE.HtmlFormat(sThamSo, False)
+        s = s & "<b>Ví dụ</b><br>" & objIDE.HtmlCode(sNoiDung)
+        s = s & "<b>Ghi chú</b><br>" & objIDE.HtmlFormat(sGhiChu, False)
+        s = s & "<b>Hàm liên quan</b><br>" & objIDE.HtmlFormat(sHamLienQuan, True)
         s = objIDE.HtmlHeader(s)
         WebBrowser1.DocumentText = s
         Return s
