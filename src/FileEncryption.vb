@@ -86,6 +86,10 @@ Public Class FileEncryption
                 File.Delete(input)
 
             Catch ex As Exception
+                ' let go of both files, and tell the caller that nothing was encrypted
+                If Me.inputFile IsNot Nothing Then Me.inputFile.Close()
+                If Me.outputFile IsNot Nothing Then Me.outputFile.Close()
+                Throw
             End Try
         End Sub
 
@@ -148,9 +152,11 @@ Public Class FileEncryption
                 File.Delete(input)
 
             Catch ex As Exception
-                ' a wrong password fails here: let go of both files, so the input can be used again
+                ' a wrong password fails here: let go of both files, so the input can be used again,
+                ' and tell the caller that nothing was decrypted
                 If Me.inputFile IsNot Nothing Then Me.inputFile.Close()
                 If Me.outputFile IsNot Nothing Then Me.outputFile.Close()
+                Throw
             End Try
         End Sub
 #End Region
@@ -180,9 +186,9 @@ Public Class FileEncryption
 
                 ' convert the char password to byte array
                 For index = 0 To keySource.GetUpperBound(0)
-                    ' convert the char to byte
+                    ' convert the char to byte: a code past one byte keeps its low byte
                     keyBytes(index) = CType( _
-                            Asc(keySource(index)), Byte)
+                            Asc(keySource(index)) And &HFF, Byte)
                 Next
 
                 ' get the key binary hash object
@@ -229,9 +235,9 @@ Public Class FileEncryption
 
                 ' convert the char password to byte array
                 For index = 0 To keySource.GetUpperBound(0)
-                    ' convert the char to byte
+                    ' convert the char to byte: a code past one byte keeps its low byte
                     ivBytes(index) = CType( _
-                            Asc(keySource(index)), Byte)
+                            Asc(keySource(index)) And &HFF, Byte)
                 Next
 
                 ' get the key binary hash object

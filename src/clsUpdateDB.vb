@@ -14,10 +14,10 @@ Public Class clsUpdateDB
         Try
             Dim client As New System.Net.WebClient
             client.DownloadFile(My.Settings.UpdateURL, sZip)
+            ExtractZipFile(sZip, appPath)
         Catch ex As Exception
             Return False
         End Try
-        ExtractZipFile(sZip, appPath)
         Return True
     End Function
     Private Shared Sub ExtractZipFile(ByVal zipFileName As String, ByVal destination As String)

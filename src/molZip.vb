@@ -15,7 +15,6 @@ Module molZip
         Shl.NameSpace(Filename).CopyHere(Input)
     End Sub
     Public Sub UnZipFile(ByVal FileName As String, ByVal Destination As String)
-        On Error Resume Next
         If Directory.Exists(Destination) = False Then
             Directory.CreateDirectory(Destination)
         End If

@@ -53,6 +53,7 @@ Public Class MainTests
         molZip.ZipFile(sFile, sZip)
         molZip.UnZipFile(sZip, Path.Combine(sDir, "out"))
         Assert.Equal("(defun c:a () (princ))", File.ReadAllText(Path.Combine(sDir, "out", "a.lsp")))
+        Assert.ThrowsAny(Of Exception)(Sub() molZip.UnZipFile(Path.Combine(sDir, "none.zip"), Path.Combine(sDir, "out")))
         Directory.Delete(sDir, True)
     End Sub
 
@@ -66,11 +67,22 @@ Public Class MainTests
         Call New FileEncryption("secret").encryptFile(sPlain, sCrypt)
         Assert.False(File.Exists(sPlain))
         Assert.NotEqual(data, File.ReadAllBytes(sCrypt))
-        Call New FileEncryption("wrong").decryptFile(sCrypt, sBack)
+        Assert.ThrowsAny(Of Exception)(Sub() Call New FileEncryption("wrong").decryptFile(sCrypt, sBack))
         Assert.True(File.Exists(sCrypt))
         Call New FileEncryption("secret").decryptFile(sCrypt, sBack)
         Assert.Equal(data, File.ReadAllBytes(sBack))
         Assert.False(File.Exists(sCrypt))
+        Assert.ThrowsAny(Of Exception)(Sub() Call New FileEncryption("secret").encryptFile(sPlain, sCrypt))
+        ' Under a double-byte code page, the code of á does not fit in a byte; the key still works.
+        Dim oldCulture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("zh-CN")
+        Try
+            Call New FileEncryption("máy").encryptFile(sBack, sCrypt)
+            Call New FileEncryption("máy").decryptFile(sCrypt, sBack)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = oldCulture
+        End Try
+        Assert.Equal(data, File.ReadAllBytes(sBack))
         File.Delete(sBack)
     End Sub
 End Class
