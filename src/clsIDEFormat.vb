@@ -89,7 +89,7 @@ Public Class clsIDEFormat
         Do While (True)
             p = GetPos(s, ";")
             If p = 0 Then
-                getHtml_with_Comment = str
+                getHtml_with_Comment = str + getHtml(s)
                 Exit Function
             End If
             p1 = GetPos(s, """")
@@ -104,7 +104,7 @@ Public Class clsIDEFormat
             End If
 
             p2 = InStr(p1 + 1, s, """")
-            If p > p2 Then
+            If p2 = 0 Then
                 str = str + getHtml(Left(s, p - 1))
                 s = Mid(s, p)
             Else
@@ -213,7 +213,7 @@ Public Class clsIDEFormat
                 HtmlFormat = HtmlFormat & "<a href=""" & WebUtility.HtmlEncode(sLink) & """>" & WebUtility.HtmlEncode(s) & "</a><br>"
             Next
         Else
-            HtmlFormat = Replace(str, vbCrLf, "<br>") + "<br>"
+            HtmlFormat = Replace(WebUtility.HtmlEncode(str), vbCrLf, "<br>") + "<br>"
         End If
 
     End Function
