@@ -74,7 +74,7 @@ Public Class frmConvert
         Dim strFileName As String
         With OpenFileDialog1
             .Filter = "Lisp files (*.lsp)|*.lsp|DCL files (*.dcl)|*.dcl"
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
             If Len(.FileName) = 0 Then
                 Exit Sub
             Else
@@ -83,7 +83,7 @@ Public Class frmConvert
         End With
         fso = CreateObject("Scripting.FileSystemObject")
         ' 1 opens the file for reading and -2 uses the system default encoding. Any error jumps to
-        ' l0 and the load is silently abandoned.
+        ' l0, which tells the user, and the text is left as it was.
         objFsoFile = fso.OpenTextFile(strFileName, 1, , -2) ' open file for reading in default mode
         Dim result = objFsoFile
         If TabControl1.SelectedIndex = 0 Then
@@ -91,7 +91,10 @@ Public Class frmConvert
         Else
             ltb.Text = result.readall
         End If
+        result.Close()
+        Exit Sub
 l0:
+        MessageBox.Show("Không mở được tệp: " & Err.Description, Me.Text)
     End Sub
     Private Sub tb1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles tb1.KeyPress
         Dim v As Integer
@@ -221,7 +224,7 @@ l0:
         With SaveFileDialog1
             .Filter = "Lisp files (*.lsp)|*.lsp|DCL files (*.dcl)|*.dcl"
 
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
             If Len(.FileName) = 0 Then
                 Exit Sub
             Else
@@ -473,8 +476,10 @@ l0:
         ' selection runs from the opening quote up to, but not including, the closing quote. For
         ' example, in a "bc" the quotes are at 2 and 5, so 2 to 4 is selected and the next search
         ' starts at 6.
-        startPos = tb1.Find("""", startPos, tb1.Text.Length, RichTextBoxFinds.None)
+        startPos = tb1.Find("""", Math.Min(startPos, tb1.Text.Length), tb1.Text.Length, RichTextBoxFinds.None)
         endPos = tb1.Find("""", startPos + 1, tb1.Text.Length, RichTextBoxFinds.None)
+        ' With no further quoted span, nothing is selected and the next click starts from the top.
+        If startPos < 0 Or endPos < 0 Then startPos = 0 : Exit Sub
         tb1.SelectionStart = startPos 'start of word 
         tb1.SelectionLength = endPos - startPos ' this is the length of the word 
         tb1.SelectionColor = Color.Violet ' for testing that the word has been selected 

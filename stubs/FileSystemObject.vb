@@ -1,5 +1,5 @@
 ' Stand-in for Scripting.FileSystemObject, the Windows scripting runtime that frmConvert's Open
-' creates by its ProgId. Only what Open calls is here: OpenTextFile for reading, and ReadAll.
+' creates by its ProgId. Only what Open calls is here: OpenTextFile for reading, ReadAll and Close.
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports System.Text
@@ -21,6 +21,8 @@ Public Class TextStream
     End Sub
     Public Function ReadAll() As String
         ReadAll = reader.ReadToEnd()
-        reader.Close()
     End Function
+    Public Sub Close()
+        reader.Close()
+    End Sub
 End Class

@@ -104,9 +104,30 @@ Public Class ConvertTests
         Assert.Equal(7, f.tb1.SelectionStart)
         Assert.Equal(3, f.tb1.SelectionLength)
         f.btnFind.PerformClick()
-        t.Stop()
         Assert.Equal(12, f.tb1.SelectionStart)
         Assert.Equal(2, f.tb1.SelectionLength)
+        ' No quoted span is left: the click finds none, and the next one starts from the top.
+        f.btnFind.PerformClick()
+        f.btnFind.PerformClick()
+        t.Stop()
+        Assert.Equal(7, f.tb1.SelectionStart)
+    End Sub
+
+    <Fact>
+    Public Sub J11_J12_CancelledDialogs_LeaveTheTextAndTheFile()
+        Dim sFile As String = Path.GetTempFileName()
+        File.WriteAllText(sFile, "(princ)")
+        f.OpenFileDialog1.FileName = sFile
+        f.SaveFileDialog1.FileName = sFile
+        f.tb1.Text = "(setq a 1)"
+        ' Each dialog is cancelled as soon as it opens.
+        Dim t As Timer = CloseMessageBoxSoon(f)
+        f.Button3.PerformClick()
+        f.Button4.PerformClick()
+        t.Stop()
+        Assert.Equal("(setq a 1)", f.tb1.Text)
+        Assert.Equal("(princ)", File.ReadAllText(sFile))
+        File.Delete(sFile)
     End Sub
 
     <Fact>
