@@ -1,31 +1,6 @@
 Public Class frmConvert
 
-    Dim s1 As String
-    Dim s2 As String
-    Dim s3 As String
-    Dim s4 As String
-    Dim s5 As String
-    Dim s6 As String
-    Dim s7 As String
-    Dim s8 As String
-    Dim s9 As String
-    Dim s10 As String
-    Dim s11 As String
-    Dim s12 As String
-    Dim s13 As String
-    Dim s14 As String
-    Dim s15 As String
-    Dim s16 As String
-    Dim s17 As String
-    Dim s18 As String
-    Dim s19 As String
-    Dim s20 As String
-    Dim s21 As String
-    Dim s22 As String
-
-
     Dim startPos As Int32 = 0
-    Dim indexOfSearchText As Int32 = 0
     Dim endPos As Int32
 
     Public AcadApp
