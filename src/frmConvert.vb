@@ -339,7 +339,7 @@ l0:
         Next
         Return ChuoiGoc 'trả lại giá trị
     End Function
-    Private Sub Form1_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmConvert_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' This is the same temporary file that Button5 writes for testing, so it is removed when
         ' the form closes.
         sfile = Application.ExecutablePath & ".lsp"
@@ -352,7 +352,7 @@ l0:
     End Sub
 
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmConvert_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         stt.Text = CStr(SttDefault)
 
     End Sub
@@ -408,7 +408,7 @@ l0:
         ch_Color(stb)
     End Sub
 
-    Private Sub Button5_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' Every failure from here on is ignored, including a missing AutoCAD.
         On Error Resume Next
 
@@ -446,7 +446,7 @@ l0:
     End Sub
 #End Region
 
-    Public Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
+    Public Sub btnFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFind.Click
         ' startPos is kept between clicks so that each click moves to the next quoted span. The
         ' selection runs from the opening quote up to, but not including, the closing quote. For
         ' example, in a "bc" the quotes are at 2 and 5, so 2 to 4 is selected and the next search
