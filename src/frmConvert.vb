@@ -6,7 +6,7 @@ Public Class frmConvert
     Public AcadApp
     Dim sfile As String
     Dim i As Integer
-    Dim SttDefault = "Chương trình hỗ trợ lập trình Lisp - Nguyễn Văn A"
+    Dim SttDefault As String = "Chương trình hỗ trợ lập trình Lisp - Nguyễn Văn A"
     Dim keyLsp As String = "0 abs acad_colordlg acad_helpdlg alert and angle angtof angtos append apply arx ascii assoc atan atof atoi atom atoms-family autoarxload autoload caddr cadr car cdr chr close command cond cons cos cvunit defun distance distof done_dialog entdel entget entlast entmake entmakex entmod entnext entsel entupd eq equal *error* eval exit exp expand expt fix float foreach function findfile fill_image gc gcd get_attr get_tile getangle getcfg getcname getcorner getdist getenv getfield getint getkword getorient getpoint getreal getstring getvar graphscr grclear grdraw grread grtext grvecs handent help if initdia initget inters itoa lambda last layoutlist layerstate-addlayers layerstate-delete layerstate-export layerstate-has layerstate-import layerstate-getlayers layersstate-rename layerstate-restore layerstate-save length list listp load load_dialog log logand logior lsh mapcar max mem member menucmd menugroup min minusp mode_tile namedobjdict nentsel nentselp new_dialog not nth null numberp open or osnap polar prin1 princ print progn prompt quit quote read read-char read-line redraw regapp rem repeat revrse rtos set setq set_tile setcfg setenv setfunhelp setq setvar setview sin slide_image snvaild sqrt ssadd ssdel ssget ssgetfirst sslength ssmemb ssname ssnamex sssetfirst startapp start_dialog start_image start_list strcase strcat strlen subst substr tablet tblnext tblobjname tblsearch term_dialog terpro textbox textpage textscr trace trans type unload_dialog untrace wcmatch while write-char write-line xdroom xdsize zerop vector_image ver vl-acad-defun vl-acad-undefun vl-arx-import vl-bb-ref vl-bb-set vl-catch-all-apply vl-catch-all-error-message vl-catch-all-error-p vl-cmdf vl-consp vl-directory-files vl-doc-export vl-doc-ref vl-evert vl-exit-with-error vl-exit-with-value vl-file-copy vl-file-delete vl-file-directory-p vl-file-rename vl-file-size vl-file-system vl-filename-base vl-filename-directory vl-filename-extension vl-filename-mktemp vl-get-resource vl-list* vl-list->string vl-list-exported-functions vl-list-length vl-list-loaded-vlx vl-load-all vl-load-com vl-load-reactors vl-mkdir vl-member-if vl-member-if-not vl-position vl-prin1-to-string vl-pric-to-string vl-propagate vl-registry-delete vl-registry-read vl-registry-write vl-remove vl-remove-if vl-remove-if-not vl-some vl-sort vl-sort-i vl-string->list vlax-for vlax-ename->vla-object"
     ''' <summary>
     ''' The list is split on single spaces, and entry 0 holds "0".
@@ -60,13 +60,12 @@ Public Class frmConvert
         ' 1 opens the file for reading and -2 uses the system default encoding. Any error jumps to
         ' l0, which tells the user, and the text is left as it was.
         objFsoFile = fso.OpenTextFile(strFileName, 1, , -2) ' open file for reading in default mode
-        Dim result = objFsoFile
         If TabControl1.SelectedIndex = 0 Then
-            tb1.Text = result.Readall
+            tb1.Text = objFsoFile.ReadAll
         Else
-            ltb.Text = result.readall
+            ltb.Text = objFsoFile.ReadAll
         End If
-        result.Close()
+        objFsoFile.Close()
         Exit Sub
 l0:
         MessageBox.Show("Không mở được tệp: " & Err.Description, Me.Text)
@@ -93,7 +92,7 @@ l0:
         Next
         If V1 > V2 Then stt.Text = "Lisp thừa " & CStr(V1 - V2) & " dấu ( . Hãy kiểm tra lại !"
         If V1 < V2 Then stt.Text = "Lisp thừa " & CStr(V2 - V1) & " dấu ) . Hãy kiểm tra lại !"
-        If V1 = V2 Then stt.Text = CStr(SttDefault)
+        If V1 = V2 Then stt.Text = SttDefault
     End Sub
     Private Sub tb1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb1.TextChanged
         ' The conversion runs before the colouring, so tb2 always reflects the latest text.
@@ -281,7 +280,6 @@ l0:
     Function ToSource(ByVal Mode As Short, ByVal str As String) As String
         Dim str1, str2, str3 As String
         Dim i As Integer
-        ToSource = ""
 
         str1 = "á ả ã ạ à Á Ả Ã Ạ À é ẻ ẽ ẹ è É Ẻ Ẽ Ẹ È í ỉ ĩ ị ì Í Ỉ Ĩ Ị Ì ú ủ ũ ụ ù Ú Ủ Ũ Ụ Ù ó ỏ õ ọ ò Ó Ỏ Õ Ọ Ò â ấ ẩ ẫ ậ ầ Â Ấ Ẩ Ẫ Ậ Ầ ê ế ể ễ ệ ề Ê Ế Ể Ễ Ệ Ề ô ố ổ ỗ ộ ồ Ô Ố Ổ Ỗ Ộ Ồ ư ứ ử ữ ự ừ Ư Ứ Ử Ữ Ự Ừ ơ ớ ở ỡ ợ ờ Ơ Ớ Ở Ỡ Ợ Ờ đ Đ ý ỷ ỹ ỵ ỳ Ý Ỷ Ỹ Ỵ Ỳ"
         str2 = "¸ ¶ · ¹ µ ¸ ¶ · ¹ µ Ð Î Ï Ñ Ì Ð Î Ï Ñ Ì Ý Ø Ü Þ × Ý Ø Ü Þ × ó ñ ò ô ï ó ñ ò ô ï ã á â ä ß ã á â ä ß © Ê È É Ë Ç ¢ Ê È É Ë Ç ª Õ Ó Ô Ö Ò £ Õ Ó Ô Ö Ò « è æ ç é å ¤ è æ ç é å ­ ø ö ÷ ù õ ¦ ø ö ÷ ù õ ¬ í ë ì î ê ¥ í ë ì î ê ® § ý û ü þ ú ý û ü þ ú"
@@ -353,7 +351,7 @@ l0:
 
 
     Private Sub frmConvert_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        stt.Text = CStr(SttDefault)
+        stt.Text = SttDefault
 
     End Sub
 #Region "Source"
@@ -371,7 +369,7 @@ l0:
         Next
         If V1 > V2 Then stt.Text = "Lisp thừa " & CStr(V1 - V2) & " dấu ( . Hãy kiểm tra lại !"
         If V1 < V2 Then stt.Text = "Lisp thừa " & CStr(V2 - V1) & " dấu ) . Hãy kiểm tra lại !"
-        If V1 = V2 Then stt.Text = CStr(SttDefault)
+        If V1 = V2 Then stt.Text = SttDefault
     End Sub
     Private Sub ltb_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ltb.TextChanged
         Supdate()
