@@ -96,7 +96,7 @@ Public Class clsVBLib
     End Function
     Function GetFuncVD(ByVal Filter As String, ByVal OrderBy As String) As DataTable
         Dim dc As DataColumn
-        Dim Dt As New DataTable
+        Dim Dt As DataTable
         ' Start from every function, unfiltered, so the added column is filled before Filter and
         ' OrderBy are applied to it.
         Dt = GetFunc(Me.dt_ham, "", "")
@@ -117,7 +117,7 @@ Public Class clsVBLib
     End Function
     Function GetFuncNhom(ByVal Filter As String, ByVal OrderBy As String) As DataTable
         Dim dc As DataColumn
-        Dim Dt As New DataTable
+        Dim Dt As DataTable
         Dt = GetFunc(Me.dt_ham, "", "")
         dc = New DataColumn("TenNhom", Type.GetType("System.String"))
         Dt.Columns.Add(dc)
@@ -137,9 +137,7 @@ Public Class clsVBLib
         Return Dt
     End Function
     Function GetReader(ByRef DT As DataTable) As IDataReader
-        Dim DTR As DataTableReader
-        DTR = DT.CreateDataReader
-        Return DTR
+        Return DT.CreateDataReader
     End Function
     Sub Del(ByRef DTSource As DataTable, ByVal Filter As String)
         For Each r As DataRow In DTSource.Select(Filter)
@@ -185,11 +183,8 @@ Public Class clsVBLib
         Return ID
     End Function
     Sub EditVD(ByVal MaViDu As String, ByVal NoiDung As String)
-        Dim r As DataRow()
-
         ' An edit deletes the row and adds it again under the same id.
         Me.Del(Me.Table_Vidu, "MaVD='" + MaViDu + "'")
-        r = Me.Table_Vidu.Select("")
         Me.Table_Vidu.Rows.Add(MaViDu, NoiDung)
     End Sub
     ''' <summary>
@@ -215,14 +210,10 @@ Public Class clsVBLib
         Return (head + tail)
     End Function
     Private Function CreateID() As String
-        Dim ret As String
-        ret = Format(Now, "yyMMddHHmmss")
-        Return ret
+        Return Format(Now, "yyMMddHHmmss")
     End Function
     Private Function FormatDate_VN(ByVal mydate As Date) As String
-        Dim s As String
         ' Day and month are not zero-padded, so day 5 of month 3 begins 5/3/.
-        s = mydate.Day & "/" & mydate.Month & "/" & mydate.Year
-        Return s
+        Return mydate.Day & "/" & mydate.Month & "/" & mydate.Year
     End Function
 End Class
