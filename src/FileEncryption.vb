@@ -1,5 +1,4 @@
-Imports System, System.IO, System.Text, System.Security.Cryptography
-Imports System.Math
+Imports System.IO, System.Security.Cryptography
 Public Class FileEncryption
 #Region "private variables"
         ' holds the password needed to encrypt or decrypt files
